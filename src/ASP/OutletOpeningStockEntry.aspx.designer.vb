@@ -5,6 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class indent_outletopeningstockentry_aspx
     Inherits Global.PharmacyStore_StoreOpeningStockEntry
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -96,7 +97,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnItemID"
 
@@ -112,7 +113,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnFootAllowLessMRP"
 
@@ -208,7 +209,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnOrgMrp"
 
@@ -224,7 +225,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnMrp"
 
@@ -240,7 +241,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnMrpType"
 
@@ -256,7 +257,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnPurType"
 
@@ -314,7 +315,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnCategory"
 
@@ -350,7 +351,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnGroupID"
 
@@ -446,7 +447,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnBreakable"
 
@@ -482,7 +483,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnBreakableQty"
 
@@ -518,7 +519,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnBatchReq"
 
@@ -568,7 +569,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnItcFlag"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -612,7 +613,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnSupplierCode"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control15
 
@@ -726,7 +727,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnTaxcode"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control19
 
@@ -898,7 +899,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnRateUnit"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control25
 
@@ -982,7 +983,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnMrpUnit"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control28
 
@@ -1066,7 +1067,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidSaved"
 
@@ -1094,7 +1095,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidChange"
 
@@ -1122,7 +1123,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidItcSlno"
 
@@ -1150,7 +1151,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidDocNo"
 
@@ -1178,7 +1179,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidRemoved"
 
@@ -1446,7 +1447,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnRowNum"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -1458,13 +1459,13 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
-        __ctrl.SetAttribute("style", "width: 90%; text-transform: uppercase;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%; text-transform: uppercase;")
 
         __ctrl.ID = "txtSupplier"
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory")
 
         Return __ctrl
     End Function
@@ -1478,7 +1479,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnSuppCode"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -1490,15 +1491,15 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
         __ctrl.ID = "txtBatchNo"
 
         __ctrl.MaxLength = 15
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory")
 
-        __ctrl.SetAttribute("style", "width: 90%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;")
 
         Return __ctrl
     End Function
@@ -1510,15 +1511,15 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
-        __ctrl.SetAttribute("style", "width: 80%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 80%;")
 
         __ctrl.ID = "txtExpDate"
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory")
 
-        __ctrl.SetAttribute("placeholder", "dd/mm/yyyy")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("placeholder", "dd/mm/yyyy")
 
         __ctrl.MaxLength = 10
 
@@ -1532,13 +1533,13 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
-        __ctrl.SetAttribute("style", "width: 90%; text-transform: uppercase;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%; text-transform: uppercase;")
 
         __ctrl.ID = "txtTax"
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory")
 
         Return __ctrl
     End Function
@@ -1552,7 +1553,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnTax"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -1564,7 +1565,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidFtaxTypeName"
 
@@ -1578,7 +1579,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidFPurTaxPer"
 
@@ -1592,7 +1593,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidFSaleTaxPer"
 
@@ -1606,7 +1607,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidFMrpTaxPer"
 
@@ -1620,7 +1621,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hidFAlias"
 
@@ -1634,17 +1635,17 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
-        __ctrl.SetAttribute("style", "width: 70%;text-align:right;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 70%;text-align:right;")
 
         __ctrl.ID = "txtQty"
 
         __ctrl.MaxLength = 10
 
-        __ctrl.SetAttribute("onkeypress", "return NumOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumOnly(event);")
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory ")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory ")
 
         Return __ctrl
     End Function
@@ -1656,17 +1657,17 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
-        __ctrl.SetAttribute("style", "width: 70%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 70%;")
 
         __ctrl.ID = "txtLooseQty"
 
         __ctrl.MaxLength = 10
 
-        __ctrl.SetAttribute("onkeypress", "return NumOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumOnly(event);")
 
-        __ctrl.SetAttribute("class", "FooterAnti Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti Mandatory")
 
         Return __ctrl
     End Function
@@ -1740,17 +1741,17 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
         __ctrl.MaxLength = 25
 
         __ctrl.ID = "txtRate"
 
-        __ctrl.SetAttribute("class", "FooterAnti FormatNumber Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti FormatNumber Mandatory")
 
-        __ctrl.SetAttribute("onkeypress", "return NumbersOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumbersOnly(event);")
 
-        __ctrl.SetAttribute("style", "text-align:right;width:90%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align:right;width:90%;")
 
         Return __ctrl
     End Function
@@ -1824,17 +1825,17 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
         __ctrl.MaxLength = 25
 
-        __ctrl.SetAttribute("class", "FooterAnti FormatNumber Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti FormatNumber Mandatory")
 
-        __ctrl.SetAttribute("onkeypress", "return NumbersOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumbersOnly(event);")
 
         __ctrl.ID = "txtOriginalMrp"
 
-        __ctrl.SetAttribute("style", "text-align:right;width:90%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align:right;width:90%;")
 
         Return __ctrl
     End Function
@@ -1846,17 +1847,17 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
 
         __ctrl.MaxLength = 25
 
-        __ctrl.SetAttribute("class", "FooterAnti FormatNumber Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FooterAnti FormatNumber Mandatory")
 
-        __ctrl.SetAttribute("onkeypress", "return NumbersOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumbersOnly(event);")
 
         __ctrl.ID = "txtMrp"
 
-        __ctrl.SetAttribute("style", "text-align:right;width:90%;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align:right;width:90%;")
 
         Return __ctrl
     End Function
@@ -1918,7 +1919,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnChange"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -1930,7 +1931,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnItcSlno"
 
@@ -1944,7 +1945,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnDocNo"
 
@@ -2130,7 +2131,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnSupplierID"
 
@@ -2146,7 +2147,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnTaxID"
 
@@ -2163,7 +2164,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnMode"
 
@@ -2181,7 +2182,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnStrip"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -2197,7 +2198,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnPack"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -2213,7 +2214,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnBatchReqd"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -2229,7 +2230,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnInvDecimal"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -2245,7 +2246,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "hdnQtyDecimal"
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         Return __ctrl
     End Function
@@ -2481,7 +2482,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         Me.hdnChanged = __ctrl
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnChanged"
 
@@ -2495,7 +2496,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         Me.hdnNetAmount = __ctrl
 
-        __ctrl.SetAttribute("type", "hidden")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
 
         __ctrl.ID = "hdnNetAmount"
 
@@ -2533,7 +2534,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.ID = "form1"
 
-        __ctrl.SetAttribute("autocomplete", "off")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
@@ -2696,9 +2697,9 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.Href = "../css/EMRStyle.css"
 
-        __ctrl.SetAttribute("rel", "stylesheet")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("rel", "stylesheet")
 
-        __ctrl.SetAttribute("type", "text/css")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text/css")
 
         Return __ctrl
     End Function
@@ -2710,9 +2711,9 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.Href = "../css/EMRPatientRecord.css"
 
-        __ctrl.SetAttribute("rel", "stylesheet")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("rel", "stylesheet")
 
-        __ctrl.SetAttribute("type", "text/css")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text/css")
 
         Return __ctrl
     End Function
@@ -2724,9 +2725,9 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.Href = "../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
 
-        __ctrl.SetAttribute("rel", "stylesheet")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("rel", "stylesheet")
 
-        __ctrl.SetAttribute("type", "text/css")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text/css")
 
         Return __ctrl
     End Function
@@ -2738,7 +2739,7 @@ Public Class indent_outletopeningstockentry_aspx
 
         __ctrl.Href = "../jqueryui/css/listbox.css"
 
-        __ctrl.SetAttribute("rel", "stylesheet")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("rel", "stylesheet")
 
         Return __ctrl
     End Function
