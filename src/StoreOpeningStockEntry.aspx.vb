@@ -741,10 +741,8 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                                     ' The quantity is shown with no decimals, so 12.6 becomes 13.
                                     DirectCast(.FindControl("txtQty"), HtmlControls.HtmlInputText).Value = FormatNumber(Val(DirectCast(rptSupplier.Items(Idx).FindControl("lblQty"), Label).Text), 0, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     DirectCast(.FindControl("txtLooseQty"), HtmlControls.HtmlInputText).Value = DirectCast(rptSupplier.Items(Idx).FindControl("lblLooseQty"), Label).Text
-                                    DirectCast(.FindControl("ddlRateUnit"), DropDownList).SelectedItem.Text = DirectCast(rptSupplier.Items(Idx).FindControl("lblRateUnit"), Label).Text
                                     DirectCast(.FindControl("ddlRateUnit"), DropDownList).SelectedValue = DirectCast(rptSupplier.Items(Idx).FindControl("hdnRateUnit"), HtmlControls.HtmlInputHidden).Value
                                     DirectCast(.FindControl("txtRate"), HtmlControls.HtmlInputText).Value = DirectCast(rptSupplier.Items(Idx).FindControl("lblRate"), Label).Text
-                                    DirectCast(.FindControl("ddlMrpUnit"), DropDownList).SelectedItem.Text = DirectCast(rptSupplier.Items(Idx).FindControl("lblMrpUnit"), Label).Text
                                     DirectCast(.FindControl("ddlMrpUnit"), DropDownList).SelectedValue = DirectCast(rptSupplier.Items(Idx).FindControl("hdnMrpUnit"), HtmlControls.HtmlInputHidden).Value
                                     DirectCast(.FindControl("txtMrp"), HtmlControls.HtmlInputText).Value = DirectCast(rptSupplier.Items(Idx).FindControl("lblMrp"), Label).Text
                                     DirectCast(.FindControl("txtOriginalMrp"), HtmlControls.HtmlInputText).Value = DirectCast(rptSupplier.Items(Idx).FindControl("lblOrgMrp"), Label).Text
@@ -805,6 +803,7 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                                 dr("MrpUnit") = DirectCast(.Items(Idx).FindControl("lblMrpUnit"), Label).Text
                                 dr("MrpUnitID") = (DirectCast(.Items(Idx).FindControl("hdnMrpUnit"), HtmlControls.HtmlInputHidden).Value)
                                 dr("Mrp") = DirectCast(.Items(Idx).FindControl("lblMrp"), Label).Text
+                                dr("OrgMrp") = DirectCast(.Items(Idx).FindControl("lblOrgMrp"), Label).Text
                                 dr("Tax") = DirectCast(.Items(Idx).FindControl("lblTax"), Label).Text
                                 dr("TaxId") = (DirectCast(.Items(Idx).FindControl("hdnTaxcode"), HtmlControls.HtmlInputHidden).Value)
                                 dr("Saved") = (DirectCast(.Items(Idx).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value())

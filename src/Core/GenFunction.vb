@@ -31,11 +31,12 @@ Namespace Cylaza.Mediware.CAS.Core
         ''' <summary>
         ''' Runs the script in the browser after this response, full postback or UpdatePanel partial
         ''' one. With once True, the same script registered again in the same response runs once;
-        ''' with False, every call runs.
+        ''' with False, every call runs. Each script ends with its own semicolon and line, since Mono
+        ''' writes the startup scripts one after another into one script block.
         ''' </summary>
         Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal once As Boolean)
             Dim key As String = If(once, script, script & Threading.Interlocked.Increment(_scriptCount))
-            ScriptManager.RegisterStartupScript(page, page.GetType(), key, script, True)
+            ScriptManager.RegisterStartupScript(page, page.GetType(), key, script & ";" & vbLf, True)
         End Sub
 
         ''' <summary>
