@@ -68,7 +68,7 @@ Public Class Site
 
     ''' <summary>The field whose posted name ends with "$" and the id (or is the id).</summary>
     Public Function FieldName(ByVal id As String) As String
-        Return Fields.Keys.Concat(Regex.Matches(Html, "name=""([^""]+)""").Select(Function(m) m.Groups(1).Value)).
+        Return Regex.Matches(Html, "name=""([^""]+)""").Select(Function(m) m.Groups(1).Value).
             First(Function(k) k = id OrElse k.EndsWith("$" & id))
     End Function
 

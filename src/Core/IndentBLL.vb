@@ -65,7 +65,6 @@ Namespace Cylaza.Mediware.CAS.Core
                         If Not row.Saved AndAlso row.Removed Then Continue For
                         Dim docNo As String = row.ITC_DOCNO
                         Dim slNo As Integer
-                        Dim stockChange As Double = row.Qty
                         If row.Saved Then
                             slNo = CInt(row.ITC_SLNO)
                             Dim oldQty As Double = CDbl(DataAccess.Command(connection, "SELECT itn_qty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteScalar())
@@ -75,9 +74,10 @@ Namespace Cylaza.Mediware.CAS.Core
                                 DataAccess.Command(connection, "DELETE FROM batchstock WHERE itc_docno = @p0 AND itc_slno = @p1 AND itn_stockqty = 0 AND itn_stocklooseqty = 0", docNo, slNo).ExecuteNonQuery()
                                 Continue For
                             End If
-                            stockChange = row.Qty - oldQty
                             DataAccess.Command(connection, "UPDATE openingdtl SET su_code = @p2, itc_batchno = @p3, itd_expdate = @p4, tx_code = @p5, itn_qty = @p6, itc_purtype = @p7, itn_purrate = @p8, itc_mrptype = @p9, itn_orgmrp = @p10, itn_mrp = @p11 WHERE itc_docno = @p0 AND itc_slno = @p1",
                                 docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp).ExecuteNonQuery()
+                            DataAccess.Command(connection, "UPDATE batchstock SET itc_batchno = @p2, itd_expdate = @p3, su_code = @p4, itn_purrate = @p5, itn_mrp = @p6, itn_stockqty = itn_stockqty + @p7 WHERE itc_docno = @p0 AND itc_slno = @p1",
+                                docNo, slNo, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty - oldQty).ExecuteNonQuery()
                         Else
                             docNo = Convert.ToString(DataAccess.Command(connection, "SELECT itc_docno FROM openinghdr WHERE it_code = @p0 AND ou_code = @p1", row.ItemCode, row.OuCode).ExecuteScalar())
                             If docNo = "" Then
@@ -87,11 +87,9 @@ Namespace Cylaza.Mediware.CAS.Core
                             slNo = CInt(DataAccess.Command(connection, "SELECT COALESCE(MAX(itc_slno), 0) + 1 FROM openingdtl WHERE itc_docno = @p0", docNo).ExecuteScalar())
                             DataAccess.Command(connection, "INSERT INTO openingdtl VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11)",
                                 docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp).ExecuteNonQuery()
-                            DataAccess.Command(connection, "INSERT INTO batchstock VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, 0, 0, @p7, @p8)",
-                                row.OuCode, row.ItemCode, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, docNo, slNo).ExecuteNonQuery()
+                            DataAccess.Command(connection, "INSERT INTO batchstock VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, 0, @p8, @p9)",
+                                row.OuCode, row.ItemCode, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty, docNo, slNo).ExecuteNonQuery()
                         End If
-                        DataAccess.Command(connection, "UPDATE batchstock SET itc_batchno = @p2, itd_expdate = @p3, su_code = @p4, itn_purrate = @p5, itn_mrp = @p6, itn_stockqty = itn_stockqty + @p7 WHERE itc_docno = @p0 AND itc_slno = @p1",
-                            docNo, slNo, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, stockChange).ExecuteNonQuery()
                     Next
                     transaction.Commit()
                 End Using
