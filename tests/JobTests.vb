@@ -75,6 +75,8 @@ Public Class JobTests
     Public Sub EditingARowFillsTheFooterAndTheNextAddUpdatesItInPlace()
         site.SignIn("OU01")
         site.Open("I001")
+        ' A browser's parser keeps the mode field inside the panel that a partial postback rewrites.
+        Assert.NotNull(New AngleSharp.Html.Parser.HtmlParser().ParseDocument(site.Html).QuerySelector("#UpdatePanel1 [name=hdnMode]"))
         site.Click("rptSupplier$ctl02$imgEdit")
         Assert.Equal("Medline & Co", site.Fields(site.FieldName("txtSupplier")))
         Assert.Equal("B1002", site.Fields(site.FieldName("txtBatchNo")))
