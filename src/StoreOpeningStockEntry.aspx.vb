@@ -772,9 +772,12 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
             End Select
 
 
-            ' Delete is handled in its own Select, after the AddRow and EditItem cases.
+            ' Delete and ClearItem are handled in their own Select, after the AddRow and EditItem cases.
+            ' ClearItem's empty argument matches no row, so every row stays as it was; the rebind
+            ' gives both a fresh footer, and edit mode ends.
             Select Case e.CommandName
-                Case "Delete"
+                Case "Delete", "ClearItem"
+                    hdnMode.Value = ""
 
                     Dim CurrentSlNo As String
                     Dim IsSaved As String

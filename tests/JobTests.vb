@@ -88,6 +88,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub ClearingTheFooterStartsItAfreshEndsEditModeAndKeepsTheRows()
+        site.SignIn("OU01")
+        site.Open("I001")
+        site.Click("rptSupplier$ctl02$imgEdit")
+        site.Click("imgclear")
+        Assert.Equal({"", "", "", "100", ""}, {"txtSupplier", "txtBatchNo", "txtQty", "txtRate", "hdnMode"}.Select(Function(id) site.Fields(site.FieldName(id))))
+        site.Click("imgAdd", "hdnSuppCode", "S01", "txtSupplier", "Apex", "hdnTax", "T01", "txtTax", "Gst 5%", "txtBatchNo", "B3001", "txtQty", "1")
+        Assert.Equal({"1|Apex Pharma Distributors|B1001|100", "2|Medline & Co|B1002|50", "3|Apex|B3001|1"}, site.Rows())
+    End Sub
+
+    <Fact>
     Public Sub DeletingAnUnsavedRowDropsItAndASavedOneIsHiddenThenRemovedBySave()
         site.SignIn("OU01")
         site.Open("I001")
