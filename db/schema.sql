@@ -84,6 +84,7 @@ CREATE TABLE openingdtl (
     itc_mrptype varchar(1) NOT NULL,
     itn_orgmrp numeric NOT NULL,
     itn_mrp numeric NOT NULL,
+    itn_looseqty numeric NOT NULL DEFAULT 0, -- as entered, beside the quantity
     PRIMARY KEY (itc_docno, itc_slno)
 );
 

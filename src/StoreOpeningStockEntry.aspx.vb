@@ -186,6 +186,8 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                     ' (ITN_PACK) as BoxQty. For example, 2 boxes with values 10 and 5 save as 2 ×
                     ' 10 × 5 = 100.
                     _OutletOpeningDTO.Qty = Convert.ToDouble(QtyAndRateTypeConvertion(DirectCast(.Items(Idx).FindControl("lblQty"), Label).Text, DirectCast(.Items(Idx).FindControl("hdnRateUnit"), HtmlControls.HtmlInputHidden).Value, lblPack.Text, lblstrip.Text, "QTY"))
+                    ' The loose quantity goes as entered, in its own column.
+                    _OutletOpeningDTO.LooseQty = Val(DirectCast(.Items(Idx).FindControl("lblLooseQty"), Label).Text)
                     ' The type is always "N" because quantity and rates have already been
                     ' converted to single units.
                     _OutletOpeningDTO.PurType = "N"

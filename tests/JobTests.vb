@@ -127,5 +127,11 @@ Public Class JobTests
         Assert.Equal({"Info: Data Saved Successfully"}, site.Messages())
         Assert.Equal({"Test|1|100|N|2|N|3|3"}, Site.Query("SELECT h.itc_calfrom, d.itc_slno, d.itn_qty::float8, d.itc_purtype, d.itn_purrate::float8, d.itc_mrptype, d.itn_orgmrp::float8, d.itn_mrp::float8 FROM openinghdr h JOIN openingdtl d USING (itc_docno) WHERE h.it_code = 'I002'"))
         Assert.Equal({"1|Apex Pharma Distributors|B5|100"}, site.Rows())
+        ' A loose quantity alone is stored as entered, with its batch's loose stock.
+        site.Open("I001")
+        site.Click("imgAdd", "hdnSuppCode", "S01", "txtSupplier", "Apex", "hdnTax", "T01", "txtTax", "Gst 5%", "txtBatchNo", "L1", "txtQty", "", "txtLooseQty", "5")
+        site.Click("btSave")
+        Assert.Equal("5", site.Text("rptSupplier_ctl03_lblLooseQty_2"))
+        Assert.Equal({"L1|0|5"}, Site.Query("SELECT itc_batchno, itn_stockqty::float8, itn_stocklooseqty::float8 FROM batchstock WHERE itc_batchno = 'L1'"))
     End Sub
 End Class

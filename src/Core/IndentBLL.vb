@@ -42,7 +42,7 @@ Namespace Cylaza.Mediware.CAS.Core
             Return DataAccess.GetTable(
                 "SELECT h.itd_docdt, i.itn_strip, i.itn_pack, c.mcc_batchrqd, s.suc_name AS Supplier, d.su_code AS SupplierCode, " &
                 "d.itc_batchno AS BatchNo, d.itd_expdate AS ExpDate, t.txc_desc AS Tax, d.tx_code AS TaxId, d.itn_qty AS Qty, " &
-                "COALESCE(b.itn_stockqty, 0) AS StockQty, 0 AS Loose, COALESCE(b.itn_stocklooseqty, 0) AS StockLooseQty, " &
+                "COALESCE(b.itn_stockqty, 0) AS StockQty, d.itn_looseqty AS Loose, COALESCE(b.itn_stocklooseqty, 0) AS StockLooseQty, " &
                 "CASE d.itc_purtype WHEN 'B' THEN 'Box' WHEN 'P' THEN 'Pack' ELSE 'No' END AS RateUnit, d.itc_purtype AS RateUnitID, d.itn_purrate AS Rate, " &
                 "CASE d.itc_mrptype WHEN 'B' THEN 'Box' WHEN 'P' THEN 'Pack' ELSE 'No' END AS MrpUnit, d.itc_mrptype AS MrpUnitID, " &
                 "d.itn_orgmrp AS OrgMrp, d.itn_mrp AS Mrp, 1 AS Saved, 0 AS Removed, 1 AS Change, d.itc_slno, d.itc_docno " &
@@ -68,16 +68,17 @@ Namespace Cylaza.Mediware.CAS.Core
                         If row.Saved Then
                             slNo = CInt(row.ITC_SLNO)
                             Dim oldQty As Double = CDbl(DataAccess.Command(connection, "SELECT itn_qty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteScalar())
+                            Dim oldLoose As Double = CDbl(DataAccess.Command(connection, "SELECT itn_looseqty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteScalar())
                             If row.Removed Then
                                 DataAccess.Command(connection, "DELETE FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteNonQuery()
-                                DataAccess.Command(connection, "UPDATE batchstock SET itn_stockqty = itn_stockqty - @p2 WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo, oldQty).ExecuteNonQuery()
+                                DataAccess.Command(connection, "UPDATE batchstock SET itn_stockqty = itn_stockqty - @p2, itn_stocklooseqty = itn_stocklooseqty - @p3 WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo, oldQty, oldLoose).ExecuteNonQuery()
                                 DataAccess.Command(connection, "DELETE FROM batchstock WHERE itc_docno = @p0 AND itc_slno = @p1 AND itn_stockqty = 0 AND itn_stocklooseqty = 0", docNo, slNo).ExecuteNonQuery()
                                 Continue For
                             End If
-                            DataAccess.Command(connection, "UPDATE openingdtl SET su_code = @p2, itc_batchno = @p3, itd_expdate = @p4, tx_code = @p5, itn_qty = @p6, itc_purtype = @p7, itn_purrate = @p8, itc_mrptype = @p9, itn_orgmrp = @p10, itn_mrp = @p11 WHERE itc_docno = @p0 AND itc_slno = @p1",
-                                docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp).ExecuteNonQuery()
-                            DataAccess.Command(connection, "UPDATE batchstock SET itc_batchno = @p2, itd_expdate = @p3, su_code = @p4, itn_purrate = @p5, itn_mrp = @p6, itn_stockqty = itn_stockqty + @p7 WHERE itc_docno = @p0 AND itc_slno = @p1",
-                                docNo, slNo, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty - oldQty).ExecuteNonQuery()
+                            DataAccess.Command(connection, "UPDATE openingdtl SET su_code = @p2, itc_batchno = @p3, itd_expdate = @p4, tx_code = @p5, itn_qty = @p6, itc_purtype = @p7, itn_purrate = @p8, itc_mrptype = @p9, itn_orgmrp = @p10, itn_mrp = @p11, itn_looseqty = @p12 WHERE itc_docno = @p0 AND itc_slno = @p1",
+                                docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp, row.LooseQty).ExecuteNonQuery()
+                            DataAccess.Command(connection, "UPDATE batchstock SET itc_batchno = @p2, itd_expdate = @p3, su_code = @p4, itn_purrate = @p5, itn_mrp = @p6, itn_stockqty = itn_stockqty + @p7, itn_stocklooseqty = itn_stocklooseqty + @p8 WHERE itc_docno = @p0 AND itc_slno = @p1",
+                                docNo, slNo, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty - oldQty, row.LooseQty - oldLoose).ExecuteNonQuery()
                         Else
                             docNo = Convert.ToString(DataAccess.Command(connection, "SELECT itc_docno FROM openinghdr WHERE it_code = @p0 AND ou_code = @p1", row.ItemCode, row.OuCode).ExecuteScalar())
                             If docNo = "" Then
@@ -85,10 +86,10 @@ Namespace Cylaza.Mediware.CAS.Core
                                     row.DocType, row.DocDate, row.ItemCode, row.OuCode, row.HoCode, calFrom).ExecuteScalar()
                             End If
                             slNo = CInt(DataAccess.Command(connection, "SELECT COALESCE(MAX(itc_slno), 0) + 1 FROM openingdtl WHERE itc_docno = @p0", docNo).ExecuteScalar())
-                            DataAccess.Command(connection, "INSERT INTO openingdtl VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11)",
-                                docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp).ExecuteNonQuery()
-                            DataAccess.Command(connection, "INSERT INTO batchstock VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, 0, @p8, @p9)",
-                                row.OuCode, row.ItemCode, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty, docNo, slNo).ExecuteNonQuery()
+                            DataAccess.Command(connection, "INSERT INTO openingdtl VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
+                                docNo, slNo, row.SupplierCode, If(row.BatchNo, ""), row.ExpDate, row.TaxCode, row.Qty, row.PurType, row.PurRate, row.MrpType, row.OrgMrp, row.Mrp, row.LooseQty).ExecuteNonQuery()
+                            DataAccess.Command(connection, "INSERT INTO batchstock VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10)",
+                                row.OuCode, row.ItemCode, If(row.BatchNo, ""), row.ExpDate, row.SupplierCode, row.PurRate, row.Mrp, row.Qty, row.LooseQty, docNo, slNo).ExecuteNonQuery()
                         End If
                     Next
                     transaction.Commit()

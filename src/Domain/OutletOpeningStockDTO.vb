@@ -1,7 +1,7 @@
 Namespace Cylaza.Mediware.CAS.Domain
     ''' <summary>
     ''' One row of an item's opening stock in an outlet, as the entry screen sends it to be saved.
-    ''' Quantities and rates are in single units.
+    ''' Quantities and rates are in single units; the loose quantity is as entered.
     ''' </summary>
     Public Class OutletOpeningStockDTO
         Public Property ItemCode As String
@@ -17,6 +17,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property BatchReqd As String
         Public Property ExpDate As DateTime
         Public Property Qty As Double
+        Public Property LooseQty As Double
         Public Property PurType As String
         Public Property PurRate As Double
         Public Property MrpType As String
