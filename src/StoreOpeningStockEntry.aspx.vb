@@ -241,6 +241,7 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
         Catch ex As Exception
             Dim objGenFunction As GenFunction = New GenFunction()
             objGenFunction.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Error','There is an Error')", False)
         End Try
     End Sub
     ''' <summary>
@@ -734,11 +735,12 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                                     DirectCast(.FindControl("hdnSuppCode"), HtmlControls.HtmlInputHidden).Value = DirectCast(rptSupplier.Items(Idx).FindControl("hdnSupplierCode"), HtmlControls.HtmlInputHidden).Value
                                     DirectCast(.FindControl("txtBatchNo"), HtmlControls.HtmlInputText).Value = DirectCast(rptSupplier.Items(Idx).FindControl("lblBatchNo"), Label).Text
                                     Dim strExpDate As String = DirectCast(rptSupplier.Items(Idx).FindControl("lblExpDate"), Label).Text.Trim
-                                    If Not _genFun.ConvertToDate(strExpDate, dateval, "dd/MM/yyyy") Then
+                                    ' A blank expiry, allowed when no batch is required, stays blank.
+                                    If strExpDate <> "" AndAlso Not _genFun.ConvertToDate(strExpDate, dateval, "dd/MM/yyyy") Then
                                         _genFun.RunScript(Me, "ShowError('Warning','Error in Expiry Date..')", False)
                                         Exit Sub
                                     Else
-                                        DirectCast(.FindControl("txtExpDate"), HtmlControls.HtmlInputText).Value = New GenFunction().GetDateString(dateval, "dd/MM/yyyy")
+                                        DirectCast(.FindControl("txtExpDate"), HtmlControls.HtmlInputText).Value = If(strExpDate = "", "", New GenFunction().GetDateString(dateval, "dd/MM/yyyy"))
                                     End If
                                     ' The quantity is shown with no decimals, so 12.6 becomes 13.
                                     DirectCast(.FindControl("txtQty"), HtmlControls.HtmlInputText).Value = FormatNumber(Val(DirectCast(rptSupplier.Items(Idx).FindControl("lblQty"), Label).Text), 0, TriState.UseDefault, TriState.UseDefault, TriState.False)
