@@ -67,8 +67,12 @@ Namespace Cylaza.Mediware.CAS.Core
                         Dim slNo As Integer
                         If row.Saved Then
                             slNo = CInt(row.ITC_SLNO)
-                            Dim oldQty As Double = CDbl(DataAccess.Command(connection, "SELECT itn_qty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteScalar())
-                            Dim oldLoose As Double = CDbl(DataAccess.Command(connection, "SELECT itn_looseqty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteScalar())
+                            Dim oldQty, oldLoose As Double
+                            Using reader As NpgsqlDataReader = DataAccess.Command(connection, "SELECT itn_qty, itn_looseqty FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteReader()
+                                reader.Read()
+                                oldQty = CDbl(reader(0))
+                                oldLoose = CDbl(reader(1))
+                            End Using
                             If row.Removed Then
                                 DataAccess.Command(connection, "DELETE FROM openingdtl WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo).ExecuteNonQuery()
                                 DataAccess.Command(connection, "UPDATE batchstock SET itn_stockqty = itn_stockqty - @p2, itn_stocklooseqty = itn_stocklooseqty - @p3 WHERE itc_docno = @p0 AND itc_slno = @p1", docNo, slNo, oldQty, oldLoose).ExecuteNonQuery()
