@@ -131,9 +131,7 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                 dtc.DefaultValue = ""
                 dt.Columns.Add(dtc)
                 For index As Integer = 0 To dt.Rows.Count - 1
-                    Dim _slnum As Integer
-                    _slnum = index + 1
-                    dt.Rows(index)(dt.Columns.Count - 1) = _slnum
+                    dt.Rows(index)(dt.Columns.Count - 1) = index + 1
                 Next
                 rptSupplier.DataSource = dt
                 rptSupplier.DataBind()
@@ -220,7 +218,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                 Next
             End With
 
-            Success = New Object
             With New IndentBLL
                 Success = .SaveOpeningStock(_outletOpeningList, Request("Calfrom"))
                 ' A result that is not Boolean shows no message.
@@ -326,7 +323,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
 
         Dim dt As New DataTable
         Dim lstr As New System.Text.StringBuilder
-        lstr.Append("")
 
         Dim _IndentBLL As IndentBLL
         Dim _PharmacyStoreBLL As PharmacyStoreBLL
@@ -645,7 +641,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                         Next
                     End With
                     With rptSupplier.Controls(rptSupplier.Controls.Count - 1).Controls(0)
-                        Dim strID As String = DirectCast(.FindControl("hdnRowNum"), HtmlControls.HtmlInputHidden).Value
                         ' Edit path: EditItem put this row's serial number into hdnRowNum and set
                         ' mode "E", so the matching row is updated in place. Select returns rows
                         ' of dtBatch itself, so writes to dr change the table. Clearing the mode
@@ -783,15 +778,10 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                 Case "Delete", "ClearItem"
                     hdnMode.Value = ""
 
-                    Dim CurrentSlNo As String
-                    Dim IsSaved As String
-
                     With rptSupplier
                         dtBatch.Clear()
                         SlNo = 0
                         For Idx As Integer = 0 To rptSupplier.Items.Count - 1
-                            CurrentSlNo = DirectCast(.Items(Idx).FindControl("lblSlNo"), Label).Text
-                            IsSaved = DirectCast(.Items(Idx).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value()
                             ' A row is kept unless it is the one being deleted and has never been
                             ' saved. A saved row being deleted stays, with Removed 1 and serial 0,
                             ' so it is still sent to SaveOpeningStock with Removed True. An
@@ -826,7 +816,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                                         dr("slno") = SlNo
                                     End If
                                 End If
-                                dr("Saved") = (DirectCast(.Items(Idx).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value())
                                 dr("STOCKQTY") = (DirectCast(.Items(Idx).FindControl("lblStockQty"), Label).Text)
                                 dr("STOCKLOOSEQTY") = (DirectCast(.Items(Idx).FindControl("lblStockLooseQty"), Label).Text)
                                 dr("Change") = Val(DirectCast(.Items(Idx).FindControl("hidChange"), HtmlControls.HtmlInputHidden).Value())
@@ -943,7 +932,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
         If IsDBNull(ObjVal) Then
             Return 0
         Else
-            Dim _GenFunction As GenFunction = New GenFunction
             Return ObjVal
         End If
     End Function
