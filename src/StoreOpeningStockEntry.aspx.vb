@@ -151,7 +151,7 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
         Try
             Dim _ExpDate As DateTime
             Dim _DocDate As DateTime
-            Dim _ExpDate1 As String
+            Dim _OpeningDate As String
             Dim Success
             Dim _outletOpeningList As New List(Of OutletOpeningStockDTO)
             ' An empty repeater stops the save. Removed rows still count as items.
@@ -180,7 +180,7 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                         _OutletOpeningDTO.ExpDate = _ExpDate
                     End If
                     ' Quantities are stored in single units, using the row's rate unit (not its
-                    ' MRP unit). lblPack.Text (ITN_STRIP) goes in as PcakQty and lblstrip.Text
+                    ' MRP unit). lblPack.Text (ITN_STRIP) goes in as PackQty and lblstrip.Text
                     ' (ITN_PACK) as BoxQty. For example, 2 boxes with values 10 and 5 save as 2 ×
                     ' 10 × 5 = 100.
                     _OutletOpeningDTO.Qty = Convert.ToDouble(QtyAndRateTypeConvertion(DirectCast(.Items(Idx).FindControl("lblQty"), Label).Text, DirectCast(.Items(Idx).FindControl("hdnRateUnit"), HtmlControls.HtmlInputHidden).Value, lblPack.Text, lblstrip.Text, "QTY"))
@@ -200,8 +200,8 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                     _OutletOpeningDTO.ITC_DOCNO = DirectCast(.Items(Idx).FindControl("hidDocNo"), HtmlControls.HtmlInputHidden).Value
                     _OutletOpeningDTO.ITC_SLNO = DirectCast(.Items(Idx).FindControl("hidItcSlno"), HtmlControls.HtmlInputHidden).Value
                     ' The opening date is read for each row but is the same value for every row.
-                    _ExpDate1 = txtOpeningDate.Text.Trim
-                    If _ExpDate1.Trim <> "" AndAlso Not _genFun.ConvertToDate(_ExpDate1, _DocDate, "dd/MM/yyyy") Then
+                    _OpeningDate = txtOpeningDate.Text.Trim
+                    If _OpeningDate.Trim <> "" AndAlso Not _genFun.ConvertToDate(_OpeningDate, _DocDate, "dd/MM/yyyy") Then
                         _genFun.RunScript(Me, "ShowError('Warning','Error in Opening Date')", False)
                         Exit Sub
                     Else
@@ -248,8 +248,8 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
     Public Sub FillItemDetails(ByVal ItemCode As String)
         Dim dt As New DataTable
         Try
-            Dim _ItemIssueBLL As New IndentBLL()
-            dt = _ItemIssueBLL.GetItemsByStore(Session("IndentOutletCode"), ItemCode, "", "")
+            Dim _IndentBLL As New IndentBLL()
+            dt = _IndentBLL.GetItemsByStore(Session("IndentOutletCode"), ItemCode, "", "")
             If dt.Rows.Count > 0 Then
                 For Each dr As DataRow In dt.Rows
                     Me.lblCategory.Text = dr("MedCategory")
@@ -939,19 +939,19 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
     ''' <summary>
     ''' Converts a quantity or rate entered in box ("B"), pack ("P") or single ("N") units into
     ''' single units. Quantities are multiplied and rates are divided. An unknown unit or conversion
-    ''' name returns 0. PcakQty and BoxQty are Integer, so label text with decimals is rounded on
+    ''' name returns 0. PackQty and BoxQty are Integer, so label text with decimals is rounded on
     ''' the way in.
     ''' </summary>
-    Private Function QtyAndRateTypeConvertion(ByVal value As String, ByVal valType As String, ByVal PcakQty As Integer, ByVal BoxQty As Integer, ByVal ConvertionFor As String) As Decimal
+    Private Function QtyAndRateTypeConvertion(ByVal value As String, ByVal valType As String, ByVal PackQty As Integer, ByVal BoxQty As Integer, ByVal ConvertionFor As String) As Decimal
         Dim returnValue As Decimal = 0
         If ConvertionFor.ToUpper = "QTY" Then
             Select Case valType
                 Case "B"  'if Type is Box
-                    ' For example, 2 boxes with PcakQty 10 and BoxQty 5 give 100. Quantities are
+                    ' For example, 2 boxes with PackQty 10 and BoxQty 5 give 100. Quantities are
                     ' not rounded to any decimal setting.
-                    returnValue = value * PcakQty * BoxQty
+                    returnValue = value * PackQty * BoxQty
                 Case "P" 'if Type is Pack
-                    returnValue = value * PcakQty
+                    returnValue = value * PackQty
                 Case "N" 'if Type is No
                     returnValue = value
             End Select
@@ -960,11 +960,11 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                 Case "B"  'if Type is Box
                     ' Rates are rounded to hdnInvDecimal places. Digit grouping is off so the
                     ' formatted string converts back to Decimal without thousand separators.
-                    ' Example: a rate of 100 per box, PcakQty 5, BoxQty 10 and two places give 100
+                    ' Example: a rate of 100 per box, PackQty 5, BoxQty 10 and two places give 100
                     ' / 5 / 10 = "2.00".
-                    returnValue = FormatNumber(value / PcakQty / BoxQty, hdnInvDecimal.Value, TriState.True, TriState.False, TriState.False)
+                    returnValue = FormatNumber(value / PackQty / BoxQty, hdnInvDecimal.Value, TriState.True, TriState.False, TriState.False)
                 Case "P" 'if Type is Pack
-                    returnValue = FormatNumber(value / PcakQty, hdnInvDecimal.Value, TriState.True, TriState.False, TriState.False)
+                    returnValue = FormatNumber(value / PackQty, hdnInvDecimal.Value, TriState.True, TriState.False, TriState.False)
                 Case "N" 'if Type is No
                     returnValue = FormatNumber(value, hdnInvDecimal.Value, TriState.True, TriState.False, TriState.False)
             End Select
