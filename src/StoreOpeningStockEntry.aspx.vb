@@ -700,7 +700,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                         dr("STOCKLOOSEQTY") = 0
                         dr("ITC_SLNO") = DirectCast(.FindControl("hdnItcSlno"), HtmlControls.HtmlInputHidden).Value()
                         dr("ITC_DOCNO") = DirectCast(.FindControl("hdnDocNo"), HtmlControls.HtmlInputHidden).Value()
-                        'Change starts
                         If dtBatch.Select("SlNo='" + DirectCast(.FindControl("hdnRowNum"), HtmlControls.HtmlInputHidden).Value + "'").Count = 0 Or dtBatch.Select("SlNo='" + DirectCast(.FindControl("hdnRowNum"), HtmlControls.HtmlInputHidden).Value + "' AND Removed=1").Count <> 0 Then
                             ' The row is added only when its serial number is not yet in the
                             ' table, or when it matches a removed row. An edited row is already
@@ -711,7 +710,6 @@ Partial Class PharmacyStore_StoreOpeningStockEntry
                                 dtBatch.Rows.Add(dr)
                             End If
                         End If
-                        'Change ends
                     End With
                     ' Binding fires ItemDataBound, which hides removed rows and recomputes the
                     ' stock labels.
